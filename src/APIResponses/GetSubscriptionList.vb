@@ -1,0 +1,220 @@
+Namespace APIResponses
+
+    ''' <summary>
+    ''' Typed view of a subscription-list reply: RecordSum plus one SubscriptionInfo per returned
+    ''' record.
+    ''' </summary>
+    Public Class GetSubscriptionList
+        Inherits APIResponse
+
+        Public RecordSum As Integer
+        Public SubscriptionInfos As List(Of GetSubscriptionList.SubscriptionInfo)
+
+        Public Sub New(ByVal SoapXML As String)
+            MyBase.New(SoapXML)
+
+        End Sub
+
+        Protected Overrides Sub Deserialize(ByVal SoapXML As System.Xml.XmlDocument)
+            ' Created first, so the list is never Nothing after this runs, even when parsing
+            ' throws.
+            Me.SubscriptionInfos = New List(Of GetSubscriptionList.SubscriptionInfo)
+
+            ' The document is written back out as UTF-8 bytes so XmlSerializer can read it from a
+            ' stream.
+            Dim xmlString As String = SoapXML.OuterXml
+            Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(xmlString)
+            Dim uStream As System.IO.MemoryStream = New System.IO.MemoryStream(byteArray)
+            Dim reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(uStream)
+            Dim requestSerial As New System.Xml.Serialization.XmlSerializer(GetType(GetSubscriptionListResponse.getSubScriptionListRsp), "getSubScriptionListRsp")
+            ' This runs outside the Try. A root other than getSubScriptionListRsp in the sdp
+            ' namespace throws to the caller.
+            Dim getSubScriptionListRsp As GetSubscriptionListResponse.getSubScriptionListRsp = DirectCast(requestSerial.Deserialize(reader), GetSubscriptionListResponse.getSubScriptionListRsp)
+
+            ' Any exception below is swallowed. Records added before it stay; the failing record
+            ' and all later ones are dropped, and no error is reported.
+            Try
+                ' Non-numeric recordSum throws here, so no records are read.
+                Me.RecordSum = CInt(getSubScriptionListRsp.recordSum)
+
+                For Each s As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfo In getSubScriptionListRsp.subScriptionInfos
+                    Dim s2 As New GetSubscriptionList.SubscriptionInfo()
+
+                    s2.OrderKey = s.orderKey
+                    s2.UserID = s.userID
+                    s2.ProductID = s.productID
+                    s2.ParentID = s.parentID
+                    ' Non-numeric parentType throws and ends the loop.
+                    s2.ParentType = CInt(s.parentType)
+                    s2.spID = s.spID
+                    ' Each date has its own Try, so a missing or malformed value leaves that field
+                    ' at DateTime.MinValue instead of dropping the record. The pattern needs
+                    ' exactly 14 digits.
+                    Try
+                        s2.SubTime = Date.ParseExact(s.subTime, "yyyyMMddHHmmss", Nothing)
+                    Catch ex As Exception
+                    End Try
+                    Try
+                        s2.UnsubTime = Date.ParseExact(s.unSubTime, "yyyyMMddHHmmss", Nothing)
+                    Catch ex As Exception
+                    End Try
+                    Try
+                        s2.NextChargeTime = Date.ParseExact(s.nextChargeTime, "yyyyMMddHHmmss", Nothing)
+                    Catch ex As Exception
+                    End Try
+                    ' Only 1 means True; 0 and any other value give False.
+                    s2.IsAutoExtend = If(s.isAutoExtend = 1, True, False)
+                    ' CType does not check the enum, so an undefined code is kept as its raw
+                    ' number.
+                    s2.SubscriptionState = CType(s.subScriptionState, GetSubscriptionList.SubscriptionInfo.SubscriptionStates)
+                    s2.PayType = CType(s.payType, GetSubscriptionList.SubscriptionInfo.PayTypes)
+                    s2.SrcProductID = s.srcProductID
+                    s2.ChannelID = CType(s.channelID, APICalls.Channels)
+                    Try
+                        s2.SubApplyTime = Date.ParseExact(s.subApplyTime, "yyyyMMddHHmmss", Nothing)
+                    Catch ex As Exception
+                    End Try
+                    Try
+                        s2.SubExpireTime = Date.ParseExact(s.subExpireTime, "yyyyMMddHHmmss", Nothing)
+                    Catch ex As Exception
+                    End Try
+
+                    ' For Each over a Nothing array throws. A record missing productNames,
+                    ' productDescs, parentNames, spNames or amountInfos therefore ends the loop.
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductNamesProductName In s.productNames
+                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                        nm.c = pn.name
+                        nm.Value = pn.value
+                        ' nm.LangInfo always exists from its field initialiser, so only a missing
+                        ' pn.langInfo can throw here.
+                        nm.LangInfo.Language = pn.langInfo.language
+                        nm.LangInfo.Country = pn.langInfo.country
+                        s2.ProductNames.Add(nm)
+                    Next
+
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductDescsProductDesc In s.productDescs
+                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                        nm.c = pn.name
+                        nm.Value = pn.value
+                        nm.LangInfo.Language = pn.langInfo.language
+                        nm.LangInfo.Country = pn.langInfo.country
+                        s2.ProductDescriptions.Add(nm)
+                    Next
+
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoParentNamesParentName In s.parentNames
+                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                        nm.c = pn.name
+                        nm.Value = pn.value
+                        nm.LangInfo.Language = pn.langInfo.language
+                        nm.LangInfo.Country = pn.langInfo.country
+                        s2.ParentNames.Add(nm)
+                    Next
+
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoSpNamesSpName In s.spNames
+                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                        nm.c = pn.name
+                        nm.Value = pn.value
+                        nm.LangInfo.Language = pn.langInfo.language
+                        nm.LangInfo.Country = pn.langInfo.country
+                        s2.spNames.Add(nm)
+                    Next
+
+                    For Each ai As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoAmountInfosAmountInfo In s.amountInfos
+                        Dim amount As New GetSubscriptionList.SubscriptionInfo.AmountInfo
+                        amount.ObjectID = ai.objectID
+                        amount.ObjectType = ai.objectType
+                        amount.TotalAmount = ai.totalAmount
+                        ' CInt and CLng throw on non-numeric text. TotalAmount is copied as text
+                        ' without parsing.
+                        amount.Unit = CInt(ai.unit)
+                        amount.UsableAmount = CLng(ai.usableAmount)
+                        s2.AmountInfos.Add(amount)
+                    Next
+
+                    Me.SubscriptionInfos.Add(s2)
+                Next
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' The constructor creates every list, so callers can Add or iterate without null checks.
+        ''' Dates that were not parsed stay at DateTime.MinValue.
+        ''' </summary>
+        Public Class SubscriptionInfo
+
+            Public OrderKey As String
+            Public UserID As String
+            Public ProductID As String
+            Public ProductNames As List(Of SubscriptionInfo.Name)
+            Public ProductDescriptions As List(Of SubscriptionInfo.Name)
+            Public ParentID As String
+            Public ParentType As Integer
+            Public ParentNames As List(Of SubscriptionInfo.Name)
+            Public spID As String
+            Public spNames As List(Of SubscriptionInfo.Name)
+            Public SubTime As DateTime
+            Public UnsubTime As DateTime
+            Public NextChargeTime As DateTime
+            Public IsAutoExtend As Boolean
+            Public SubscriptionState As SubscriptionInfo.SubscriptionStates
+            Public PayType As SubscriptionInfo.PayTypes
+            Public SrcProductID As String
+            Public ChannelID As APICalls.Channels
+            Public SubApplyTime As DateTime
+            Public SubExpireTime As DateTime
+            Public AmountInfos As List(Of SubscriptionInfo.AmountInfo)
+
+            Public Sub New()
+                Me.ProductNames = New List(Of Name)
+                Me.ProductDescriptions = New List(Of Name)
+                Me.ParentNames = New List(Of Name)
+                Me.spNames = New List(Of Name)
+                Me.AmountInfos = New List(Of AmountInfo)
+            End Sub
+
+            Public Class Name
+                Public c As String
+                Public Value As String
+                Public LangInfo As New CLangInfo
+
+                Public Class CLangInfo
+                    Public Language As String
+                    Public Country As String
+                End Class
+            End Class
+
+            ''' <summary>
+            ''' Values are cast directly from the reply's integer codes, so renumbering a member
+            ''' changes which state a code means.
+            ''' </summary>
+            Public Enum SubscriptionStates
+                ToTakeEffect = 0
+                Normal = 1
+                Paused = 2
+                Canceled = 3
+                Expired = 4
+                InGracePeriod = 5
+                InChargeFreePeriod = 6
+            End Enum
+
+            ''' <summary>
+            ''' Same direct cast: codes other than 0, 1 and 18 still pass and are held as unnamed
+            ''' values.
+            ''' </summary>
+            Public Enum PayTypes
+                MobilePhone = 0
+                BonusPoints = 1
+                GiftCard = 18
+            End Enum
+
+            Public Class AmountInfo
+                Public ObjectID As String
+                Public ObjectType As String
+                Public TotalAmount As String
+                Public Unit As Integer
+                Public UsableAmount As Long
+            End Class
+        End Class
+    End Class
+End Namespace
