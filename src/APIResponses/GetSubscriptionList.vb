@@ -31,20 +31,20 @@ Namespace APIResponses
             ' namespace throws to the caller.
             Dim getSubScriptionListRsp As GetSubscriptionListResponse.getSubScriptionListRsp = DirectCast(requestSerial.Deserialize(reader), GetSubscriptionListResponse.getSubScriptionListRsp)
 
-            ' Any exception below is swallowed. Records added before it stay; the failing record
-            ' and all later ones are dropped, and no error is reported.
+            ' Any exception below reaches the caller, so a reply that cannot be read is never
+            ' taken for a shorter list.
             Try
-                ' Non-numeric recordSum throws here, so no records are read.
+                ' Non-numeric recordSum throws here.
                 Me.RecordSum = CInt(getSubScriptionListRsp.recordSum)
 
-                For Each s As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfo In getSubScriptionListRsp.subScriptionInfos
+                For Each s As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfo In If(getSubScriptionListRsp.subScriptionInfos, {})
                     Dim s2 As New GetSubscriptionList.SubscriptionInfo()
 
                     s2.OrderKey = s.orderKey
                     s2.UserID = s.userID
                     s2.ProductID = s.productID
                     s2.ParentID = s.parentID
-                    ' Non-numeric parentType throws and ends the loop.
+                    ' Non-numeric parentType throws.
                     s2.ParentType = CInt(s.parentType)
                     s2.spID = s.spID
                     ' Each date has its own Try, so a missing or malformed value leaves that field
@@ -79,47 +79,47 @@ Namespace APIResponses
                     Catch ex As Exception
                     End Try
 
-                    ' For Each over a Nothing array throws. A record missing productNames,
-                    ' productDescs, parentNames, spNames or amountInfos therefore ends the loop.
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductNamesProductName In s.productNames
+                    ' A record missing productNames, productDescs, parentNames, spNames or
+                    ' amountInfos reads as an empty list.
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductNamesProductName In If(s.productNames, {})
                         Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
                         nm.c = pn.name
                         nm.Value = pn.value
-                        ' nm.LangInfo always exists from its field initialiser, so only a missing
-                        ' pn.langInfo can throw here.
-                        nm.LangInfo.Language = pn.langInfo.language
-                        nm.LangInfo.Country = pn.langInfo.country
+                        ' nm.LangInfo always exists from its field initialiser; a missing
+                        ' pn.langInfo leaves its language and country Nothing.
+                        nm.LangInfo.Language = pn.langInfo?.language
+                        nm.LangInfo.Country = pn.langInfo?.country
                         s2.ProductNames.Add(nm)
                     Next
 
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductDescsProductDesc In s.productDescs
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductDescsProductDesc In If(s.productDescs, {})
                         Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
                         nm.c = pn.name
                         nm.Value = pn.value
-                        nm.LangInfo.Language = pn.langInfo.language
-                        nm.LangInfo.Country = pn.langInfo.country
+                        nm.LangInfo.Language = pn.langInfo?.language
+                        nm.LangInfo.Country = pn.langInfo?.country
                         s2.ProductDescriptions.Add(nm)
                     Next
 
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoParentNamesParentName In s.parentNames
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoParentNamesParentName In If(s.parentNames, {})
                         Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
                         nm.c = pn.name
                         nm.Value = pn.value
-                        nm.LangInfo.Language = pn.langInfo.language
-                        nm.LangInfo.Country = pn.langInfo.country
+                        nm.LangInfo.Language = pn.langInfo?.language
+                        nm.LangInfo.Country = pn.langInfo?.country
                         s2.ParentNames.Add(nm)
                     Next
 
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoSpNamesSpName In s.spNames
+                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoSpNamesSpName In If(s.spNames, {})
                         Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
                         nm.c = pn.name
                         nm.Value = pn.value
-                        nm.LangInfo.Language = pn.langInfo.language
-                        nm.LangInfo.Country = pn.langInfo.country
+                        nm.LangInfo.Language = pn.langInfo?.language
+                        nm.LangInfo.Country = pn.langInfo?.country
                         s2.spNames.Add(nm)
                     Next
 
-                    For Each ai As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoAmountInfosAmountInfo In s.amountInfos
+                    For Each ai As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoAmountInfosAmountInfo In If(s.amountInfos, {})
                         Dim amount As New GetSubscriptionList.SubscriptionInfo.AmountInfo
                         amount.ObjectID = ai.objectID
                         amount.ObjectType = ai.objectType
@@ -134,6 +134,7 @@ Namespace APIResponses
                     Me.SubscriptionInfos.Add(s2)
                 Next
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 

@@ -57,19 +57,46 @@ Public Class GetSubscriptionListReplyTests
     End Sub
 
     <Fact>
-    Public Sub RecordMissingAWrapperEndsTheLoop()
+    Public Sub MissingOptionalPartsReadAsEmpty()
         Dim rsp As New GetSubscriptionList(Soap.Envelope(Nothing,
             <sdp:getSubScriptionListRsp xmlns:sdp="http://www.sdp.com/schema/subscription/v1_0/local">
                 <sdp:recordSum>3</sdp:recordSum>
                 <sdp:subScriptionInfos>
                     <sdp:subScriptionInfo><sdp:orderKey>1</sdp:orderKey><sdp:productNames/><sdp:productDescs/><sdp:parentNames/><sdp:spNames/><sdp:amountInfos/></sdp:subScriptionInfo>
-                    <sdp:subScriptionInfo><sdp:orderKey>2</sdp:orderKey><sdp:productNames/><sdp:productDescs/><sdp:parentNames/><sdp:spNames/></sdp:subScriptionInfo>
+                    <sdp:subScriptionInfo><sdp:orderKey>2</sdp:orderKey>
+                        <sdp:productNames><sdp:productName><name>en</name><value>Daily news</value></sdp:productName></sdp:productNames>
+                    </sdp:subScriptionInfo>
                     <sdp:subScriptionInfo><sdp:orderKey>3</sdp:orderKey><sdp:productNames/><sdp:productDescs/><sdp:parentNames/><sdp:spNames/><sdp:amountInfos/></sdp:subScriptionInfo>
                 </sdp:subScriptionInfos>
             </sdp:getSubScriptionListRsp>))
 
-        Assert.Equal(3, rsp.RecordSum)
-        Assert.Equal("1", Assert.Single(rsp.SubscriptionInfos).OrderKey)
+        Assert.Equal({"1", "2", "3"}, rsp.SubscriptionInfos.Select(Function(s) s.OrderKey))
+        Dim name As GetSubscriptionList.SubscriptionInfo.Name = Assert.Single(rsp.SubscriptionInfos(1).ProductNames)
+        Assert.Equal("Daily news", name.Value)
+        Assert.Null(name.LangInfo.Language)
+        Assert.Empty(rsp.SubscriptionInfos(1).AmountInfos)
+
+        ' No subScriptionInfos wrapper at all: no records.
+        rsp = New GetSubscriptionList(Soap.Envelope(Nothing,
+            <sdp:getSubScriptionListRsp xmlns:sdp="http://www.sdp.com/schema/subscription/v1_0/local">
+                <sdp:recordSum>0</sdp:recordSum>
+            </sdp:getSubScriptionListRsp>))
+        Assert.Equal(0, rsp.RecordSum)
+        Assert.Empty(rsp.SubscriptionInfos)
+    End Sub
+
+    <Fact>
+    Public Sub UnreadableRecordThrows()
+        Assert.Throws(Of InvalidCastException)(
+            Function() New GetSubscriptionList(Soap.Envelope(Nothing,
+                <sdp:getSubScriptionListRsp xmlns:sdp="http://www.sdp.com/schema/subscription/v1_0/local">
+                    <sdp:recordSum>1</sdp:recordSum>
+                    <sdp:subScriptionInfos>
+                        <sdp:subScriptionInfo><sdp:orderKey>1</sdp:orderKey>
+                            <sdp:amountInfos><sdp:amountInfo><objectID>sms</objectID><unit>kg</unit><usableAmount>1</usableAmount></sdp:amountInfo></sdp:amountInfos>
+                        </sdp:subScriptionInfo>
+                    </sdp:subScriptionInfos>
+                </sdp:getSubScriptionListRsp>)))
     End Sub
 
     <Fact>
