@@ -26,10 +26,10 @@ Namespace APIResponses
             Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(xmlString)
             Dim uStream As System.IO.MemoryStream = New System.IO.MemoryStream(byteArray)
             Dim reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(uStream)
-            Dim requestSerial As New System.Xml.Serialization.XmlSerializer(GetType(GetSubscriptionListResponse.getSubScriptionListRsp), "getSubScriptionListRsp")
+            Dim responseSerial As New System.Xml.Serialization.XmlSerializer(GetType(GetSubscriptionListResponse.getSubScriptionListRsp), "getSubScriptionListRsp")
             ' This runs outside the Try. A root other than getSubScriptionListRsp in the sdp
             ' namespace throws to the caller.
-            Dim getSubScriptionListRsp As GetSubscriptionListResponse.getSubScriptionListRsp = DirectCast(requestSerial.Deserialize(reader), GetSubscriptionListResponse.getSubScriptionListRsp)
+            Dim getSubScriptionListRsp As GetSubscriptionListResponse.getSubScriptionListRsp = DirectCast(responseSerial.Deserialize(reader), GetSubscriptionListResponse.getSubScriptionListRsp)
 
             ' Any exception below reaches the caller, so a reply that cannot be read is never
             ' taken for a shorter list.
@@ -38,44 +38,44 @@ Namespace APIResponses
                 Me.RecordSum = CInt(getSubScriptionListRsp.recordSum)
 
                 For Each s As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfo In If(getSubScriptionListRsp.subScriptionInfos, {})
-                    Dim s2 As New GetSubscriptionList.SubscriptionInfo()
+                    Dim info As New GetSubscriptionList.SubscriptionInfo()
 
-                    s2.OrderKey = s.orderKey
-                    s2.UserID = s.userID
-                    s2.ProductID = s.productID
-                    s2.ParentID = s.parentID
+                    info.OrderKey = s.orderKey
+                    info.UserID = s.userID
+                    info.ProductID = s.productID
+                    info.ParentID = s.parentID
                     ' Non-numeric parentType throws.
-                    s2.ParentType = CInt(s.parentType)
-                    s2.spID = s.spID
+                    info.ParentType = CInt(s.parentType)
+                    info.spID = s.spID
                     ' Each date has its own Try, so a missing or malformed value leaves that field
                     ' at DateTime.MinValue instead of dropping the record. The pattern needs
                     ' exactly 14 digits.
                     Try
-                        s2.SubTime = Date.ParseExact(s.subTime, "yyyyMMddHHmmss", Nothing)
+                        info.SubTime = Date.ParseExact(s.subTime, "yyyyMMddHHmmss", Nothing)
                     Catch ex As Exception
                     End Try
                     Try
-                        s2.UnsubTime = Date.ParseExact(s.unSubTime, "yyyyMMddHHmmss", Nothing)
+                        info.UnsubTime = Date.ParseExact(s.unSubTime, "yyyyMMddHHmmss", Nothing)
                     Catch ex As Exception
                     End Try
                     Try
-                        s2.NextChargeTime = Date.ParseExact(s.nextChargeTime, "yyyyMMddHHmmss", Nothing)
+                        info.NextChargeTime = Date.ParseExact(s.nextChargeTime, "yyyyMMddHHmmss", Nothing)
                     Catch ex As Exception
                     End Try
                     ' Only 1 means True; 0 and any other value give False.
-                    s2.IsAutoExtend = If(s.isAutoExtend = 1, True, False)
+                    info.IsAutoExtend = If(s.isAutoExtend = 1, True, False)
                     ' CType does not check the enum, so an undefined code is kept as its raw
                     ' number.
-                    s2.SubscriptionState = CType(s.subScriptionState, GetSubscriptionList.SubscriptionInfo.SubscriptionStates)
-                    s2.PayType = CType(s.payType, GetSubscriptionList.SubscriptionInfo.PayTypes)
-                    s2.SrcProductID = s.srcProductID
-                    s2.ChannelID = CType(s.channelID, APICalls.Channels)
+                    info.SubscriptionState = CType(s.subScriptionState, GetSubscriptionList.SubscriptionInfo.SubscriptionStates)
+                    info.PayType = CType(s.payType, GetSubscriptionList.SubscriptionInfo.PayTypes)
+                    info.SrcProductID = s.srcProductID
+                    info.ChannelID = CType(s.channelID, APICalls.Channels)
                     Try
-                        s2.SubApplyTime = Date.ParseExact(s.subApplyTime, "yyyyMMddHHmmss", Nothing)
+                        info.SubApplyTime = Date.ParseExact(s.subApplyTime, "yyyyMMddHHmmss", Nothing)
                     Catch ex As Exception
                     End Try
                     Try
-                        s2.SubExpireTime = Date.ParseExact(s.subExpireTime, "yyyyMMddHHmmss", Nothing)
+                        info.SubExpireTime = Date.ParseExact(s.subExpireTime, "yyyyMMddHHmmss", Nothing)
                     Catch ex As Exception
                     End Try
 
@@ -89,7 +89,7 @@ Namespace APIResponses
                         ' pn.langInfo leaves its language and country Nothing.
                         nm.LangInfo.Language = pn.langInfo?.language
                         nm.LangInfo.Country = pn.langInfo?.country
-                        s2.ProductNames.Add(nm)
+                        info.ProductNames.Add(nm)
                     Next
 
                     For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductDescsProductDesc In If(s.productDescs, {})
@@ -98,7 +98,7 @@ Namespace APIResponses
                         nm.Value = pn.value
                         nm.LangInfo.Language = pn.langInfo?.language
                         nm.LangInfo.Country = pn.langInfo?.country
-                        s2.ProductDescriptions.Add(nm)
+                        info.ProductDescriptions.Add(nm)
                     Next
 
                     For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoParentNamesParentName In If(s.parentNames, {})
@@ -107,7 +107,7 @@ Namespace APIResponses
                         nm.Value = pn.value
                         nm.LangInfo.Language = pn.langInfo?.language
                         nm.LangInfo.Country = pn.langInfo?.country
-                        s2.ParentNames.Add(nm)
+                        info.ParentNames.Add(nm)
                     Next
 
                     For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoSpNamesSpName In If(s.spNames, {})
@@ -116,7 +116,7 @@ Namespace APIResponses
                         nm.Value = pn.value
                         nm.LangInfo.Language = pn.langInfo?.language
                         nm.LangInfo.Country = pn.langInfo?.country
-                        s2.spNames.Add(nm)
+                        info.spNames.Add(nm)
                     Next
 
                     For Each ai As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoAmountInfosAmountInfo In If(s.amountInfos, {})
@@ -128,10 +128,10 @@ Namespace APIResponses
                         ' without parsing.
                         amount.Unit = CInt(ai.unit)
                         amount.UsableAmount = CLng(ai.usableAmount)
-                        s2.AmountInfos.Add(amount)
+                        info.AmountInfos.Add(amount)
                     Next
 
-                    Me.SubscriptionInfos.Add(s2)
+                    Me.SubscriptionInfos.Add(info)
                 Next
             Catch ex As Exception
                 Throw
