@@ -63,7 +63,7 @@ Namespace APIResponses
                     Catch ex As Exception
                     End Try
                     ' Only 1 means True; 0 and any other value give False.
-                    info.IsAutoExtend = If(s.isAutoExtend = 1, True, False)
+                    info.IsAutoExtend = (s.isAutoExtend = 1)
                     ' CType does not check the enum, so an undefined code is kept as its raw
                     ' number.
                     info.SubscriptionState = CType(s.subScriptionState, GetSubscriptionList.SubscriptionInfo.SubscriptionStates)
