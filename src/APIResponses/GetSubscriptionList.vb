@@ -27,115 +27,110 @@ Namespace APIResponses
             Dim uStream As System.IO.MemoryStream = New System.IO.MemoryStream(byteArray)
             Dim reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(uStream)
             Dim responseSerial As New System.Xml.Serialization.XmlSerializer(GetType(GetSubscriptionListResponse.getSubScriptionListRsp), "getSubScriptionListRsp")
-            ' This runs outside the Try. A root other than getSubScriptionListRsp in the sdp
-            ' namespace throws to the caller.
+            ' A root other than getSubScriptionListRsp in the sdp namespace throws to the caller.
             Dim getSubScriptionListRsp As GetSubscriptionListResponse.getSubScriptionListRsp = DirectCast(responseSerial.Deserialize(reader), GetSubscriptionListResponse.getSubScriptionListRsp)
 
             ' Any exception below reaches the caller, so a reply that cannot be read is never
             ' taken for a shorter list.
-            Try
-                ' Non-numeric recordSum throws here.
-                Me.RecordSum = CInt(getSubScriptionListRsp.recordSum)
+            ' Non-numeric recordSum throws here.
+            Me.RecordSum = CInt(getSubScriptionListRsp.recordSum)
 
-                For Each s As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfo In If(getSubScriptionListRsp.subScriptionInfos, {})
-                    Dim info As New GetSubscriptionList.SubscriptionInfo()
+            For Each s As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfo In If(getSubScriptionListRsp.subScriptionInfos, {})
+                Dim info As New GetSubscriptionList.SubscriptionInfo()
 
-                    info.OrderKey = s.orderKey
-                    info.UserID = s.userID
-                    info.ProductID = s.productID
-                    info.ParentID = s.parentID
-                    ' Non-numeric parentType throws.
-                    info.ParentType = CInt(s.parentType)
-                    info.spID = s.spID
-                    ' Each date has its own Try, so a missing or malformed value leaves that field
-                    ' at DateTime.MinValue instead of dropping the record. The pattern needs
-                    ' exactly 14 digits.
-                    Try
-                        info.SubTime = Date.ParseExact(s.subTime, "yyyyMMddHHmmss", Nothing)
-                    Catch ex As Exception
-                    End Try
-                    Try
-                        info.UnsubTime = Date.ParseExact(s.unSubTime, "yyyyMMddHHmmss", Nothing)
-                    Catch ex As Exception
-                    End Try
-                    Try
-                        info.NextChargeTime = Date.ParseExact(s.nextChargeTime, "yyyyMMddHHmmss", Nothing)
-                    Catch ex As Exception
-                    End Try
-                    ' Only 1 means True; 0 and any other value give False.
-                    info.IsAutoExtend = (s.isAutoExtend = 1)
-                    ' CType does not check the enum, so an undefined code is kept as its raw
-                    ' number.
-                    info.SubscriptionState = CType(s.subScriptionState, GetSubscriptionList.SubscriptionInfo.SubscriptionStates)
-                    info.PayType = CType(s.payType, GetSubscriptionList.SubscriptionInfo.PayTypes)
-                    info.SrcProductID = s.srcProductID
-                    info.ChannelID = CType(s.channelID, APICalls.Channels)
-                    Try
-                        info.SubApplyTime = Date.ParseExact(s.subApplyTime, "yyyyMMddHHmmss", Nothing)
-                    Catch ex As Exception
-                    End Try
-                    Try
-                        info.SubExpireTime = Date.ParseExact(s.subExpireTime, "yyyyMMddHHmmss", Nothing)
-                    Catch ex As Exception
-                    End Try
+                info.OrderKey = s.orderKey
+                info.UserID = s.userID
+                info.ProductID = s.productID
+                info.ParentID = s.parentID
+                ' Non-numeric parentType throws.
+                info.ParentType = CInt(s.parentType)
+                info.spID = s.spID
+                ' Each date has its own Try, so a missing or malformed value leaves that field
+                ' at DateTime.MinValue instead of dropping the record. The pattern needs
+                ' exactly 14 digits.
+                Try
+                    info.SubTime = Date.ParseExact(s.subTime, "yyyyMMddHHmmss", Nothing)
+                Catch ex As Exception
+                End Try
+                Try
+                    info.UnsubTime = Date.ParseExact(s.unSubTime, "yyyyMMddHHmmss", Nothing)
+                Catch ex As Exception
+                End Try
+                Try
+                    info.NextChargeTime = Date.ParseExact(s.nextChargeTime, "yyyyMMddHHmmss", Nothing)
+                Catch ex As Exception
+                End Try
+                ' Only 1 means True; 0 and any other value give False.
+                info.IsAutoExtend = (s.isAutoExtend = 1)
+                ' CType does not check the enum, so an undefined code is kept as its raw
+                ' number.
+                info.SubscriptionState = CType(s.subScriptionState, GetSubscriptionList.SubscriptionInfo.SubscriptionStates)
+                info.PayType = CType(s.payType, GetSubscriptionList.SubscriptionInfo.PayTypes)
+                info.SrcProductID = s.srcProductID
+                info.ChannelID = CType(s.channelID, APICalls.Channels)
+                Try
+                    info.SubApplyTime = Date.ParseExact(s.subApplyTime, "yyyyMMddHHmmss", Nothing)
+                Catch ex As Exception
+                End Try
+                Try
+                    info.SubExpireTime = Date.ParseExact(s.subExpireTime, "yyyyMMddHHmmss", Nothing)
+                Catch ex As Exception
+                End Try
 
-                    ' A record missing productNames, productDescs, parentNames, spNames or
-                    ' amountInfos reads as an empty list.
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductNamesProductName In If(s.productNames, {})
-                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
-                        nm.c = pn.name
-                        nm.Value = pn.value
-                        ' nm.LangInfo always exists from its field initialiser; a missing
-                        ' pn.langInfo leaves its language and country Nothing.
-                        nm.LangInfo.Language = pn.langInfo?.language
-                        nm.LangInfo.Country = pn.langInfo?.country
-                        info.ProductNames.Add(nm)
-                    Next
-
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductDescsProductDesc In If(s.productDescs, {})
-                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
-                        nm.c = pn.name
-                        nm.Value = pn.value
-                        nm.LangInfo.Language = pn.langInfo?.language
-                        nm.LangInfo.Country = pn.langInfo?.country
-                        info.ProductDescriptions.Add(nm)
-                    Next
-
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoParentNamesParentName In If(s.parentNames, {})
-                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
-                        nm.c = pn.name
-                        nm.Value = pn.value
-                        nm.LangInfo.Language = pn.langInfo?.language
-                        nm.LangInfo.Country = pn.langInfo?.country
-                        info.ParentNames.Add(nm)
-                    Next
-
-                    For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoSpNamesSpName In If(s.spNames, {})
-                        Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
-                        nm.c = pn.name
-                        nm.Value = pn.value
-                        nm.LangInfo.Language = pn.langInfo?.language
-                        nm.LangInfo.Country = pn.langInfo?.country
-                        info.spNames.Add(nm)
-                    Next
-
-                    For Each ai As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoAmountInfosAmountInfo In If(s.amountInfos, {})
-                        Dim amount As New GetSubscriptionList.SubscriptionInfo.AmountInfo
-                        amount.ObjectID = ai.objectID
-                        amount.ObjectType = ai.objectType
-                        amount.TotalAmount = ai.totalAmount
-                        ' CInt and CLng throw on non-numeric text. TotalAmount is copied as text
-                        ' without parsing.
-                        amount.Unit = CInt(ai.unit)
-                        amount.UsableAmount = CLng(ai.usableAmount)
-                        info.AmountInfos.Add(amount)
-                    Next
-
-                    Me.SubscriptionInfos.Add(info)
+                ' A record missing productNames, productDescs, parentNames, spNames or
+                ' amountInfos reads as an empty list.
+                For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductNamesProductName In If(s.productNames, {})
+                    Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                    nm.c = pn.name
+                    nm.Value = pn.value
+                    ' nm.LangInfo always exists from its field initialiser; a missing
+                    ' pn.langInfo leaves its language and country Nothing.
+                    nm.LangInfo.Language = pn.langInfo?.language
+                    nm.LangInfo.Country = pn.langInfo?.country
+                    info.ProductNames.Add(nm)
                 Next
-            Catch ex As Exception
-                Throw
-            End Try
+
+                For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoProductDescsProductDesc In If(s.productDescs, {})
+                    Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                    nm.c = pn.name
+                    nm.Value = pn.value
+                    nm.LangInfo.Language = pn.langInfo?.language
+                    nm.LangInfo.Country = pn.langInfo?.country
+                    info.ProductDescriptions.Add(nm)
+                Next
+
+                For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoParentNamesParentName In If(s.parentNames, {})
+                    Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                    nm.c = pn.name
+                    nm.Value = pn.value
+                    nm.LangInfo.Language = pn.langInfo?.language
+                    nm.LangInfo.Country = pn.langInfo?.country
+                    info.ParentNames.Add(nm)
+                Next
+
+                For Each pn As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoSpNamesSpName In If(s.spNames, {})
+                    Dim nm As New GetSubscriptionList.SubscriptionInfo.Name
+                    nm.c = pn.name
+                    nm.Value = pn.value
+                    nm.LangInfo.Language = pn.langInfo?.language
+                    nm.LangInfo.Country = pn.langInfo?.country
+                    info.spNames.Add(nm)
+                Next
+
+                For Each ai As GetSubscriptionListResponse.getSubScriptionListRspSubScriptionInfosSubScriptionInfoAmountInfosAmountInfo In If(s.amountInfos, {})
+                    Dim amount As New GetSubscriptionList.SubscriptionInfo.AmountInfo
+                    amount.ObjectID = ai.objectID
+                    amount.ObjectType = ai.objectType
+                    amount.TotalAmount = ai.totalAmount
+                    ' CInt and CLng throw on non-numeric text. TotalAmount is copied as text
+                    ' without parsing.
+                    amount.Unit = CInt(ai.unit)
+                    amount.UsableAmount = CLng(ai.usableAmount)
+                    info.AmountInfos.Add(amount)
+                Next
+
+                Me.SubscriptionInfos.Add(info)
+            Next
         End Sub
 
         ''' <summary>
