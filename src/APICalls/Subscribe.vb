@@ -24,7 +24,7 @@ Namespace APICalls
             req.subInfo = New SubscribeProductBody.subscribeProductRequestSubscribeProductReqSubInfo()
             req.subInfo.productID = Me.ProductID
             req.subInfo.operCode = Me.OperCode
-            req.subInfo.channelID = CInt(Me.ChannelID)
+            req.subInfo.channelID = Me.ChannelID
             Dim body As New SubscribeProductBody.subscribeProductRequest()
             body.subscribeProductReq = req
 

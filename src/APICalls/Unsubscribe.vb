@@ -24,7 +24,7 @@ Namespace APICalls
             req.subInfo = New UnsubscribeProductBody.unSubscribeProductRequestUnSubscribeProductReqSubInfo()
             req.subInfo.productID = Me.ProductID
             req.subInfo.operCode = Me.OperCode
-            req.subInfo.channelID = CInt(Me.ChannelID)
+            req.subInfo.channelID = Me.ChannelID
             Dim body As New UnsubscribeProductBody.unSubscribeProductRequest()
             body.unSubscribeProductReq = req
 
